@@ -1,0 +1,23 @@
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace utilerias
+
+    ''' <summary>
+    ''' The same four handler names are declared in DLLZaltafen.utilities, so code importing both
+    ''' namespaces must qualify them or the names become ambiguous.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub datetimeCompletedEventHandler(ByVal sender As Object, ByVal e As datetimeCompletedEventArgs)
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub get_xmlCompletedEventHandler(ByVal sender As Object, ByVal e As get_xmlCompletedEventArgs)
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub report_totalCompletedEventHandler(ByVal sender As Object, ByVal e As report_totalCompletedEventArgs)
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.34209")>  _
+    Public Delegate Sub report_uuidCompletedEventHandler(ByVal sender As Object, ByVal e As report_uuidCompletedEventArgs)
+
+End Namespace
