@@ -5,7 +5,7 @@ Imports System
 Imports System.Diagnostics
 Imports System.Xml.Serialization
 
-Namespace utilities
+Namespace utilerias
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.34209"),  _
      System.SerializableAttribute(),  _
@@ -13,6 +13,8 @@ Namespace utilities
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://facturacion.zaltafen.com/utilities")>  _
     Partial Public Class report_totalResponse
+        
+        Private report_totalResultField As ReportTotalResult
         
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property report_totalResult() As ReportTotalResult
@@ -31,6 +33,20 @@ Namespace utilities
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://facturacion.zaltafen.com/utilities")>  _
     Partial Public Class report_total
+        
+        Private usernameField As String
+        
+        Private passwordField As String
+        
+        Private taxpayer_idField As String
+        
+        Private date_fromField As System.Nullable(Of Date)
+        
+        Private date_fromFieldSpecified As Boolean
+        
+        Private date_toField As System.Nullable(Of Date)
+        
+        Private date_toFieldSpecified As Boolean
         
         Public Property username() As String
             Get
@@ -115,6 +131,10 @@ Namespace utilities
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="apps.services.soap.core.views")>  _
     Partial Public Class ReportTotal
         
+        Private totalField As String
+        
+        Private taxpayer_idField As String
+        
         ''' <summary>
         ''' xsd:integer has no upper bound, so the value is kept as a String. Integer.Parse
         ''' overflows at 2147483648 and up. A nil element arrives as Nothing.
@@ -146,6 +166,10 @@ Namespace utilities
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="apps.services.soap.core.views")>  _
     Partial Public Class ReportTotalResult
+        
+        Private resultField() As ReportTotal
+        
+        Private errorField As String
         
         ''' <summary>
         ''' A missing or nil wrapper gives Nothing, and an empty wrapper gives a zero-length array.
@@ -179,6 +203,10 @@ Namespace utilities
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="apps.services.soap.core.views")>  _
     Partial Public Class DateResult
         
+        Private errorField As String
+        
+        Private datetimeField As String
+        
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property [error]() As String
             Get
@@ -207,6 +235,8 @@ Namespace utilities
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://facturacion.zaltafen.com/utilities")>  _
     Partial Public Class datetimeResponse
         
+        Private datetimeResultField As DateResult
+        
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property datetimeResult() As DateResult
             Get
@@ -223,6 +253,8 @@ Namespace utilities
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class datetimeCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
             MyBase.New(exception, cancelled, userState)
@@ -246,6 +278,8 @@ Namespace utilities
     Partial Public Class report_totalCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
         
+        Private results() As Object
+        
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
             MyBase.New(exception, cancelled, userState)
             Me.results = results
@@ -265,6 +299,8 @@ Namespace utilities
     Partial Public Class report_uuidCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
         
+        Private results() As Object
+        
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
             MyBase.New(exception, cancelled, userState)
             Me.results = results
@@ -283,6 +319,8 @@ Namespace utilities
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
     Partial Public Class get_xmlCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
             MyBase.New(exception, cancelled, userState)
