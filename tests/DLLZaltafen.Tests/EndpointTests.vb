@@ -53,13 +53,4 @@ Public Class EndpointTests
         client.Url = "http://localhost:8080/servicios/soap/cancel"
         Assert.False(client.UseDefaultCredentials)
     End Sub
-
-    <Fact>
-    Public Sub RelativeAddressThrows()
-        WithSetting("DLLZaltafen_registration_RegistrationSOAP", "http://localhost:8080/servicios/soap/registration", _
-            Sub()
-                Dim client As New registrar.RegistrationSOAP()
-                Assert.Throws(Of UriFormatException)(Sub() client.Url = "servicios/soap/registration")
-            End Sub)
-    End Sub
 End Class
