@@ -467,6 +467,7 @@ Namespace timbrado
     End Class
 End Namespace
 
+'Types of the production client, stamp.StampSOAP (src/stamp/StampSOAP.vb). The demo client's are in StampSOAP1.vb.
 Namespace stamp
     
     '''<remarks/>
