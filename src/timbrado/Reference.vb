@@ -467,7 +467,7 @@ Namespace timbrado
     End Class
 End Namespace
 
-'Types of the production client, stamp.StampSOAP (src/stamp/StampSOAP.vb). The demo client's are in StampSOAP1.vb.
+'Types of the production client, stamp.StampSOAP (src/stamp/StampSOAP.vb). The demo client's are in StampTypes.vb.
 Namespace stamp
     
     '''<remarks/>
