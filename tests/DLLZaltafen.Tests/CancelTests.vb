@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' The cancel service's jobs, through the demo (cancelacion) and production (cancel) clients.
+''' The cancel service's operations, through the demo (cancelacion) and production (cancel) clients.
 ''' </summary>
 <Collection("stub")>
 Public Class CancelTests

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' The registration service's jobs, through the registrar and registration clients.
+''' The registration service's operations, through the registrar and registration clients.
 ''' </summary>
 <Collection("stub")>
 Public Class RegistrationTests

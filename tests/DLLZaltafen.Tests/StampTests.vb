@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' The stamp service's jobs, through the demo (timbrado) and production (stamp) clients.
+''' The stamp service's operations, through the demo (timbrado) and production (stamp) clients.
 ''' </summary>
 <Collection("stub")>
 Public Class StampTests

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' The utilities service's jobs, through the demo (utilerias) and production (utilities) clients.
+''' The utilities service's operations, through the demo (utilerias) and production (utilities) clients.
 ''' </summary>
 <Collection("stub")>
 Public Class UtilitiesTests
